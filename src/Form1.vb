@@ -81,7 +81,12 @@ Public Class Form1
 
     Public Sub OpenSettingsFile(ByVal fileName As String)
         avrDataString = System.IO.File.ReadAllText(fileName)
-        ShowDataString_pcdi24()
+        Try
+            ShowDataString_pcdi24()
+        Catch ex As InvalidCastException
+            ' a check box's line or value is missing, so its text can't be read as 0 or 1
+            MsgBox("Data error!", MsgBoxStyle.OkOnly, "Error!")
+        End Try
     End Sub
 
     Public Sub SaveSettingsFile(ByVal fileName As String)

@@ -9,8 +9,8 @@
 Module FTD2XX_stub
 
     Public Const FT_OK As Integer = 0
-    Public Const FT_INVALID_HANDLE As Integer = 1
-    Public Const FT_DEVICE_NOT_FOUND As Integer = 2
+    Private Const FT_INVALID_HANDLE As Integer = 1
+    Private Const FT_DEVICE_NOT_FOUND As Integer = 2
     Public Const FT_PURGE_RX As Integer = 1
 
     ' What the unit tells of itself: its device text, boot version and software version.
