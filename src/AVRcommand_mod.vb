@@ -104,7 +104,12 @@ Module AVRcommand_mod
         AvrSoftwareVer = answer(10) & "." & answer(11)
         answer = Avr_ReadEeprom(0, 2)
         If comErr = 1 Then Exit Sub
-        AvrDataVer = Format(answer(0), "00") & Format(answer(1), "00")
+        SetAvrDataVer(answer)
+    End Sub
+
+    ' AvrDataVer from EEPROM bytes 0 and 1, as the "04:" line of the settings text needs it
+    Public Sub SetAvrDataVer(ByVal eepData() As Byte)
+        AvrDataVer = Format(eepData(0), "00") & Format(eepData(1), "00")
     End Sub
 
     Public Function Avr_ReadEeprom(ByVal address As Integer, ByVal count As Integer) As Byte()

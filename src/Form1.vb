@@ -54,7 +54,7 @@ Public Class Form1
             MsgBox("Communication error!", MsgBoxStyle.OkOnly, "Error!")
             Exit Sub
         End If
-        AvrDataVer = Format(eepData(0), "00") & Format(eepData(1), "00")
+        SetAvrDataVer(eepData)
         avrEepDataString = ""
         For i As Integer = 2 To 347
             avrEepDataString = avrEepDataString & eepData(i).ToString("X2")

@@ -75,7 +75,7 @@ Module FTD2XX_stub
     Private Sub UnitCommand(ByVal command() As Byte, ByVal length As Integer)
         Dim eepromFile As String = UnitFile("eeprom.bin")
         If length < 1 Or Not System.IO.File.Exists(eepromFile) Then Exit Sub
-        Dim eeprom() As Byte = System.IO.File.ReadAllBytes(eepromFile)
+        Dim eeprom() As Byte
         Dim address As Integer = 0
         Dim count As Integer = 0
         If length >= 3 Then address = command(1) + 256 * command(2)
@@ -96,11 +96,13 @@ Module FTD2XX_stub
                 unitAnswer.Add(live(liveAddress))
                 liveAddress = liveAddress + 1
             Case "E"
+                eeprom = System.IO.File.ReadAllBytes(eepromFile)
                 For i As Integer = address To Math.Min(address + count, eeprom.Length) - 1
                     unitAnswer.Add(eeprom(i))
                 Next
             Case "W"
                 If length < 5 + count Then Exit Sub
+                eeprom = System.IO.File.ReadAllBytes(eepromFile)
                 If address + count > eeprom.Length Then ReDim Preserve eeprom(address + count - 1)
                 Array.Copy(command, 5, eeprom, address, count)
                 System.IO.File.WriteAllBytes(eepromFile, eeprom)

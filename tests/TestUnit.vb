@@ -38,7 +38,7 @@ Module TestUnit
         Return condition()
     End Function
 
-    ' Form1 shown, and its poll run until the unit in the folder answers.
+    ' Form1 shown, and its poll run until the unit that IGNITION_UNIT names answers.
     Public Sub ShowWithUnit()
         MainForm.Show()
         Assert.True(WaitFor(Function() MainForm.ButtonRead.Enabled), MainForm.LabelStatus.Text)
