@@ -71,6 +71,7 @@ Public Class FormMonitor
             If ComInDec = 1 Then LabelRevLimit.Text = "REV LIMIT"
 
             If ExitButton = 1 Then
+                Exit Do
             Else
                 Timer1.Enabled = True
                 Exit Sub

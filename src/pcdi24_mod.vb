@@ -300,12 +300,12 @@ Module pcdi24_mod
         tempStr1 = ConvertStrToSignedDec(StringIn.Substring(682, 2)) / 10
         retStr = retStr & "1d: " & tempStr1 & " <advance 2>" & vbCrLf
         ' powerjet ----------------------------------------------------------------------------------------------------
-        tempStr1 = ConvertStrToSignedDec(StringIn.Substring(684, 2)) * 100
+        tempStr1 = ConvertStrToDec(StringIn.Substring(684, 2)) * 100
         ' The first two power-jet values (bytes 344 and 345) are hundreds of rpm. The last two
-        ' (bytes 346 and 347) are printed unscaled.
-        tempStr2 = ConvertStrToSignedDec(StringIn.Substring(686, 2)) * 100
-        tempStr3 = CInt(ConvertStrToSignedDec(StringIn.Substring(688, 2)))
-        tempStr4 = CInt(ConvertStrToSignedDec(StringIn.Substring(690, 2)))
+        ' (bytes 346 and 347) are printed unscaled. All four are unsigned, as the encoder stores them.
+        tempStr2 = ConvertStrToDec(StringIn.Substring(686, 2)) * 100
+        tempStr3 = CInt(ConvertStrToDec(StringIn.Substring(688, 2)))
+        tempStr4 = CInt(ConvertStrToDec(StringIn.Substring(690, 2)))
         retStr = retStr & "1e: " & tempStr1 & " " & tempStr2 & " " & tempStr3 & " " & tempStr4 & " <power jet>" & vbCrLf
 
         Return (retStr)

@@ -3,14 +3,17 @@ Public Class UnitTests
     ' Read puts the decoded EEPROM of the unit into the boxes.
     <Fact>
     Public Sub ReadShowsTheUnitsSettings()
-        ' static angle 7D 00, first rpm of map #1 45, advance 1 E7, TPS enable 1
-        NewUnit(2, &H7D, 3, 0, 236, 45, 342, &HE7, 335, 1)
+        ' static angle 7D 00, first rpm of map #1 45, advance 1 E7, TPS enable 1, power-jet on rpm
+        ' and on TPS 130 and 200 (unsigned)
+        NewUnit(2, &H7D, 3, 0, 236, 45, 342, &HE7, 335, 1, 344, 130, 346, 200)
         ShowWithUnit()
         MainForm.ButtonRead.PerformClick()
         Assert.Equal("12.5", MainForm.StaticAngle.Text)
         Assert.Equal("4500", MainForm.Ign1Tps1Rpm1.Text)
         Assert.Equal("-2.5", MainForm.Advance1.Text)
         Assert.True(MainForm.TpsEnable.Checked)
+        Assert.Equal("13000", MainForm.PowerJet1OnRpm.Text)
+        Assert.Equal("200", MainForm.PowerJet1OnTps.Text)
     End Sub
 
     ' Write leaves the unit's EEPROM holding the encoded values of the boxes.
