@@ -17,18 +17,18 @@ Public Class FormMonitor
             Call AVR_SetAddress(0)
             ' Any communication error skips the rest of the pass. Ten failed passes in one tick
             ' close the monitor and hand control back to the main window.
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
             ComIn = Avr_ReadData()
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
             ComIn = ComIn & Avr_ReadData()
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
 
             LabelRpm.Text = Convert16StrToDec(ComIn)
 
             ComIn = Avr_ReadData()
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
             ComIn = ComIn & Avr_ReadData()
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
 
             ' The unit reports advance in tenths of a degree, so 125 shows as 12.5.
             Param = (Convert16StrToDec(ComIn)) / 10
@@ -36,26 +36,26 @@ Public Class FormMonitor
 
             ' TPS
             Call AVR_SetAddress(5)
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
             ComIn = Avr_ReadData()
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
 
             ComInDec = ConvertStrToDec(ComIn)
             LabelTps.Text = ComInDec & "%"
 
             ComIn = Avr_ReadData()
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
             ComInDec = ConvertStrToDec(ComIn)
             LabelIgnMap.Text = "#" & ComInDec
 
             ' POWER-JET
             Call AVR_SetAddress(8)
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
             ComIn = Avr_ReadData()
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
             ' The first value read is overwritten; only the second is shown.
             ComIn = Avr_ReadData()
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
             ComInDec = ConvertStrToDec(ComIn)
             ' Values other than 0 or 1 leave the label unchanged.
             If ComInDec = 0 Then LabelPowerJet1.Text = "OFF"
@@ -65,7 +65,7 @@ Public Class FormMonitor
             ' REV LIMIT
             Call AVR_SetAddress(13)
             ComIn = Avr_ReadData()
-            If comErr = 1 Then GoTo UscDaProg
+            If comErr = 1 Then GoTo ComError
             ComInDec = ConvertStrToDec(ComIn)
             If ComInDec = 0 Then LabelRevLimit.Text = ""
             If ComInDec = 1 Then LabelRevLimit.Text = "REV LIMIT"
@@ -77,7 +77,7 @@ Public Class FormMonitor
                 Exit Sub
             End If
 
-UscDaProg:
+ComError:
             RetryCnt = RetryCnt + 1
         Loop While RetryCnt < 10
         Timer1.Enabled = False

@@ -315,7 +315,7 @@ Module pcdi24_mod
     Public Sub ShowDataString_pcdi24()
         Dim numChars As UInteger
         Dim dataPos As UInteger
-        Dim ankle, move As Byte
+        Dim angleNr, revNr As Byte
 
         ' Cleared first, so a flag left by an earlier call cannot raise the message at the end of
         ' this pass.
@@ -346,508 +346,508 @@ Module pcdi24_mod
         Form1.IgnMap.Text = avrDataString.Substring(dataPos, numChars)
 
         ' Angle1
-        For ankle = 0 To 11
-            ' Index k fills column k+1. Line order alternates map #1 and #2 within each throttle
+        For angleNr = 0 To 11
+            ' angleNr n fills column n+1. Line order alternates map #1 and #2 within each throttle
             ' band: 0a/0b is band 1, 0c/0d band 2 and 0e/0f band 3. This matches the Ign1/Ign2 and
             ' Tps1..Tps3 control names.
-            dataPos = GetDataPosition(avrDataString, "0a:", ankle)
+            dataPos = GetDataPosition(avrDataString, "0a:", angleNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If ankle = 0 Then
+            If angleNr = 0 Then
                 Form1.Ign1Tps1Angle1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 1 Then
+            If angleNr = 1 Then
                 Form1.Ign1Tps1Angle2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 2 Then
+            If angleNr = 2 Then
                 Form1.Ign1Tps1Angle3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 3 Then
+            If angleNr = 3 Then
                 Form1.Ign1Tps1Angle4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 4 Then
+            If angleNr = 4 Then
                 Form1.Ign1Tps1Angle5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 5 Then
+            If angleNr = 5 Then
                 Form1.Ign1Tps1Angle6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 6 Then
+            If angleNr = 6 Then
                 Form1.Ign1Tps1Angle7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 7 Then
+            If angleNr = 7 Then
                 Form1.Ign1Tps1Angle8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 8 Then
+            If angleNr = 8 Then
                 Form1.Ign1Tps1Angle9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 9 Then
+            If angleNr = 9 Then
                 Form1.Ign1Tps1Angle10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 10 Then
+            If angleNr = 10 Then
                 Form1.Ign1Tps1Angle11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 11 Then
+            If angleNr = 11 Then
                 Form1.Ign1Tps1Angle12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' Angle2
-        For ankle = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "0b:", ankle)
+        For angleNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "0b:", angleNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If ankle = 0 Then
+            If angleNr = 0 Then
                 Form1.Ign2Tps1Angle1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 1 Then
+            If angleNr = 1 Then
                 Form1.Ign2Tps1Angle2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 2 Then
+            If angleNr = 2 Then
                 Form1.Ign2Tps1Angle3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 3 Then
+            If angleNr = 3 Then
                 Form1.Ign2Tps1Angle4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 4 Then
+            If angleNr = 4 Then
                 Form1.Ign2Tps1Angle5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 5 Then
+            If angleNr = 5 Then
                 Form1.Ign2Tps1Angle6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 6 Then
+            If angleNr = 6 Then
                 Form1.Ign2Tps1Angle7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 7 Then
+            If angleNr = 7 Then
                 Form1.Ign2Tps1Angle8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 8 Then
+            If angleNr = 8 Then
                 Form1.Ign2Tps1Angle9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 9 Then
+            If angleNr = 9 Then
                 Form1.Ign2Tps1Angle10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 10 Then
+            If angleNr = 10 Then
                 Form1.Ign2Tps1Angle11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 11 Then
+            If angleNr = 11 Then
                 Form1.Ign2Tps1Angle12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' Angle3
-        For ankle = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "0c:", ankle)
+        For angleNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "0c:", angleNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If ankle = 0 Then
+            If angleNr = 0 Then
                 Form1.Ign1Tps2Angle1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 1 Then
+            If angleNr = 1 Then
                 Form1.Ign1Tps2Angle2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 2 Then
+            If angleNr = 2 Then
                 Form1.Ign1Tps2Angle3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 3 Then
+            If angleNr = 3 Then
                 Form1.Ign1Tps2Angle4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 4 Then
+            If angleNr = 4 Then
                 Form1.Ign1Tps2Angle5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 5 Then
+            If angleNr = 5 Then
                 Form1.Ign1Tps2Angle6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 6 Then
+            If angleNr = 6 Then
                 Form1.Ign1Tps2Angle7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 7 Then
+            If angleNr = 7 Then
                 Form1.Ign1Tps2Angle8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 8 Then
+            If angleNr = 8 Then
                 Form1.Ign1Tps2Angle9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 9 Then
+            If angleNr = 9 Then
                 Form1.Ign1Tps2Angle10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 10 Then
+            If angleNr = 10 Then
                 Form1.Ign1Tps2Angle11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 11 Then
+            If angleNr = 11 Then
                 Form1.Ign1Tps2Angle12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' Angle4
-        For ankle = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "0d:", ankle)
+        For angleNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "0d:", angleNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If ankle = 0 Then
+            If angleNr = 0 Then
                 Form1.Ign2Tps2Angle1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 1 Then
+            If angleNr = 1 Then
                 Form1.Ign2Tps2Angle2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 2 Then
+            If angleNr = 2 Then
                 Form1.Ign2Tps2Angle3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 3 Then
+            If angleNr = 3 Then
                 Form1.Ign2Tps2Angle4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 4 Then
+            If angleNr = 4 Then
                 Form1.Ign2Tps2Angle5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 5 Then
+            If angleNr = 5 Then
                 Form1.Ign2Tps2Angle6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 6 Then
+            If angleNr = 6 Then
                 Form1.Ign2Tps2Angle7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 7 Then
+            If angleNr = 7 Then
                 Form1.Ign2Tps2Angle8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 8 Then
+            If angleNr = 8 Then
                 Form1.Ign2Tps2Angle9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 9 Then
+            If angleNr = 9 Then
                 Form1.Ign2Tps2Angle10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 10 Then
+            If angleNr = 10 Then
                 Form1.Ign2Tps2Angle11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 11 Then
+            If angleNr = 11 Then
                 Form1.Ign2Tps2Angle12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' Angle5
-        For ankle = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "0e:", ankle)
+        For angleNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "0e:", angleNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If ankle = 0 Then
+            If angleNr = 0 Then
                 Form1.Ign1Tps3Angle1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 1 Then
+            If angleNr = 1 Then
                 Form1.Ign1Tps3Angle2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 2 Then
+            If angleNr = 2 Then
                 Form1.Ign1Tps3Angle3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 3 Then
+            If angleNr = 3 Then
                 Form1.Ign1Tps3Angle4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 4 Then
+            If angleNr = 4 Then
                 Form1.Ign1Tps3Angle5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 5 Then
+            If angleNr = 5 Then
                 Form1.Ign1Tps3Angle6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 6 Then
+            If angleNr = 6 Then
                 Form1.Ign1Tps3Angle7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 7 Then
+            If angleNr = 7 Then
                 Form1.Ign1Tps3Angle8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 8 Then
+            If angleNr = 8 Then
                 Form1.Ign1Tps3Angle9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 9 Then
+            If angleNr = 9 Then
                 Form1.Ign1Tps3Angle10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 10 Then
+            If angleNr = 10 Then
                 Form1.Ign1Tps3Angle11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 11 Then
+            If angleNr = 11 Then
                 Form1.Ign1Tps3Angle12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' Angle6
-        For ankle = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "0f:", ankle)
+        For angleNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "0f:", angleNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If ankle = 0 Then
+            If angleNr = 0 Then
                 Form1.Ign2Tps3Angle1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 1 Then
+            If angleNr = 1 Then
                 Form1.Ign2Tps3Angle2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 2 Then
+            If angleNr = 2 Then
                 Form1.Ign2Tps3Angle3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 3 Then
+            If angleNr = 3 Then
                 Form1.Ign2Tps3Angle4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 4 Then
+            If angleNr = 4 Then
                 Form1.Ign2Tps3Angle5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 5 Then
+            If angleNr = 5 Then
                 Form1.Ign2Tps3Angle6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 6 Then
+            If angleNr = 6 Then
                 Form1.Ign2Tps3Angle7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 7 Then
+            If angleNr = 7 Then
                 Form1.Ign2Tps3Angle8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 8 Then
+            If angleNr = 8 Then
                 Form1.Ign2Tps3Angle9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 9 Then
+            If angleNr = 9 Then
                 Form1.Ign2Tps3Angle10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 10 Then
+            If angleNr = 10 Then
                 Form1.Ign2Tps3Angle11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If ankle = 11 Then
+            If angleNr = 11 Then
                 Form1.Ign2Tps3Angle12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' IgnRev1
-        For move = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "10:", move)
+        For revNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "10:", revNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If move = 0 Then
+            If revNr = 0 Then
                 Form1.Ign1Tps1Rpm1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 1 Then
+            If revNr = 1 Then
                 Form1.Ign1Tps1Rpm2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 2 Then
+            If revNr = 2 Then
                 Form1.Ign1Tps1Rpm3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 3 Then
+            If revNr = 3 Then
                 Form1.Ign1Tps1Rpm4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 4 Then
+            If revNr = 4 Then
                 Form1.Ign1Tps1Rpm5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 5 Then
+            If revNr = 5 Then
                 Form1.Ign1Tps1Rpm6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 6 Then
+            If revNr = 6 Then
                 Form1.Ign1Tps1Rpm7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 7 Then
+            If revNr = 7 Then
                 Form1.Ign1Tps1Rpm8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 8 Then
+            If revNr = 8 Then
                 Form1.Ign1Tps1Rpm9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 9 Then
+            If revNr = 9 Then
                 Form1.Ign1Tps1Rpm10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 10 Then
+            If revNr = 10 Then
                 Form1.Ign1Tps1Rpm11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 11 Then
+            If revNr = 11 Then
                 Form1.Ign1Tps1Rpm12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' IgnRev2
-        For move = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "11:", move)
+        For revNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "11:", revNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If move = 0 Then
+            If revNr = 0 Then
                 Form1.Ign2Tps1Rpm1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 1 Then
+            If revNr = 1 Then
                 Form1.Ign2Tps1Rpm2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 2 Then
+            If revNr = 2 Then
                 Form1.Ign2Tps1Rpm3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 3 Then
+            If revNr = 3 Then
                 Form1.Ign2Tps1Rpm4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 4 Then
+            If revNr = 4 Then
                 Form1.Ign2Tps1Rpm5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 5 Then
+            If revNr = 5 Then
                 Form1.Ign2Tps1Rpm6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 6 Then
+            If revNr = 6 Then
                 Form1.Ign2Tps1Rpm7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 7 Then
+            If revNr = 7 Then
                 Form1.Ign2Tps1Rpm8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 8 Then
+            If revNr = 8 Then
                 Form1.Ign2Tps1Rpm9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 9 Then
+            If revNr = 9 Then
                 Form1.Ign2Tps1Rpm10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 10 Then
+            If revNr = 10 Then
                 Form1.Ign2Tps1Rpm11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 11 Then
+            If revNr = 11 Then
                 Form1.Ign2Tps1Rpm12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' IgnRev3
-        For move = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "12:", move)
+        For revNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "12:", revNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If move = 0 Then
+            If revNr = 0 Then
                 Form1.Ign1Tps2Rpm1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 1 Then
+            If revNr = 1 Then
                 Form1.Ign1Tps2Rpm2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 2 Then
+            If revNr = 2 Then
                 Form1.Ign1Tps2Rpm3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 3 Then
+            If revNr = 3 Then
                 Form1.Ign1Tps2Rpm4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 4 Then
+            If revNr = 4 Then
                 Form1.Ign1Tps2Rpm5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 5 Then
+            If revNr = 5 Then
                 Form1.Ign1Tps2Rpm6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 6 Then
+            If revNr = 6 Then
                 Form1.Ign1Tps2Rpm7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 7 Then
+            If revNr = 7 Then
                 Form1.Ign1Tps2Rpm8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 8 Then
+            If revNr = 8 Then
                 Form1.Ign1Tps2Rpm9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 9 Then
+            If revNr = 9 Then
                 Form1.Ign1Tps2Rpm10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 10 Then
+            If revNr = 10 Then
                 Form1.Ign1Tps2Rpm11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 11 Then
+            If revNr = 11 Then
                 Form1.Ign1Tps2Rpm12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' IgnRev4
-        For move = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "13:", move)
+        For revNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "13:", revNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If move = 0 Then
+            If revNr = 0 Then
                 Form1.Ign2Tps2Rpm1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 1 Then
+            If revNr = 1 Then
                 Form1.Ign2Tps2Rpm2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 2 Then
+            If revNr = 2 Then
                 Form1.Ign2Tps2Rpm3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 3 Then
+            If revNr = 3 Then
                 Form1.Ign2Tps2Rpm4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 4 Then
+            If revNr = 4 Then
                 Form1.Ign2Tps2Rpm5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 5 Then
+            If revNr = 5 Then
                 Form1.Ign2Tps2Rpm6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 6 Then
+            If revNr = 6 Then
                 Form1.Ign2Tps2Rpm7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 7 Then
+            If revNr = 7 Then
                 Form1.Ign2Tps2Rpm8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 8 Then
+            If revNr = 8 Then
                 Form1.Ign2Tps2Rpm9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 9 Then
+            If revNr = 9 Then
                 Form1.Ign2Tps2Rpm10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 10 Then
+            If revNr = 10 Then
                 Form1.Ign2Tps2Rpm11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 11 Then
+            If revNr = 11 Then
                 Form1.Ign2Tps2Rpm12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' IgnRev5
-        For move = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "14:", move)
+        For revNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "14:", revNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If move = 0 Then
+            If revNr = 0 Then
                 Form1.Ign1Tps3Rpm1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 1 Then
+            If revNr = 1 Then
                 Form1.Ign1Tps3Rpm2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 2 Then
+            If revNr = 2 Then
                 Form1.Ign1Tps3Rpm3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 3 Then
+            If revNr = 3 Then
                 Form1.Ign1Tps3Rpm4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 4 Then
+            If revNr = 4 Then
                 Form1.Ign1Tps3Rpm5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 5 Then
+            If revNr = 5 Then
                 Form1.Ign1Tps3Rpm6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 6 Then
+            If revNr = 6 Then
                 Form1.Ign1Tps3Rpm7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 7 Then
+            If revNr = 7 Then
                 Form1.Ign1Tps3Rpm8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 8 Then
+            If revNr = 8 Then
                 Form1.Ign1Tps3Rpm9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 9 Then
+            If revNr = 9 Then
                 Form1.Ign1Tps3Rpm10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 10 Then
+            If revNr = 10 Then
                 Form1.Ign1Tps3Rpm11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 11 Then
+            If revNr = 11 Then
                 Form1.Ign1Tps3Rpm12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
 
         ' IgnRev6
-        For move = 0 To 11
-            dataPos = GetDataPosition(avrDataString, "15:", move)
+        For revNr = 0 To 11
+            dataPos = GetDataPosition(avrDataString, "15:", revNr)
             numChars = GetDataLength(avrDataString, dataPos)
-            If move = 0 Then
+            If revNr = 0 Then
                 Form1.Ign2Tps3Rpm1.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 1 Then
+            If revNr = 1 Then
                 Form1.Ign2Tps3Rpm2.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 2 Then
+            If revNr = 2 Then
                 Form1.Ign2Tps3Rpm3.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 3 Then
+            If revNr = 3 Then
                 Form1.Ign2Tps3Rpm4.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 4 Then
+            If revNr = 4 Then
                 Form1.Ign2Tps3Rpm5.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 5 Then
+            If revNr = 5 Then
                 Form1.Ign2Tps3Rpm6.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 6 Then
+            If revNr = 6 Then
                 Form1.Ign2Tps3Rpm7.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 7 Then
+            If revNr = 7 Then
                 Form1.Ign2Tps3Rpm8.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 8 Then
+            If revNr = 8 Then
                 Form1.Ign2Tps3Rpm9.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 9 Then
+            If revNr = 9 Then
                 Form1.Ign2Tps3Rpm10.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 10 Then
+            If revNr = 10 Then
                 Form1.Ign2Tps3Rpm11.Text = avrDataString.Substring(dataPos, numChars)
             End If
-            If move = 11 Then
+            If revNr = 11 Then
                 Form1.Ign2Tps3Rpm12.Text = avrDataString.Substring(dataPos, numChars)
             End If
         Next
@@ -1202,12 +1202,12 @@ Module pcdi24_mod
         avrDataString = avrDataString & "1d: " & dataStr & " <advance 2>" & vbCrLf
         ' powerjet ----------------------------------------------------------------------------------------------------
         dataStr = Form1.PowerJet1OnRpm.Value
-        Dim pjrpm As String = Form1.PowerJet1OffRpm.Value
-        Dim pjtps As String = Form1.PowerJet1OnTps.Value
-        Dim pjtps2 As String = Form1.PowerJet1OffTps.Value
+        Dim pjOffRpm As String = Form1.PowerJet1OffRpm.Value
+        Dim pjOnTps As String = Form1.PowerJet1OnTps.Value
+        Dim pjOffTps As String = Form1.PowerJet1OffTps.Value
         ' The order has to match indices 0 to 3 of "1e:" in the encoder: on rpm, off rpm, on TPS,
         ' off TPS.
-        avrDataString = avrDataString & "1e: " & dataStr & " " & pjrpm & " " & pjtps & " " & pjtps2 & " <power jet>" & vbCrLf
+        avrDataString = avrDataString & "1e: " & dataStr & " " & pjOffRpm & " " & pjOnTps & " " & pjOffTps & " <power jet>" & vbCrLf
 
     End Sub
 
@@ -1279,141 +1279,141 @@ Module pcdi24_mod
 
         ' nr 1 to 12 angles2 -------------------------------------------------------------------------------------
         ' data nr1 to 12
-        For i1 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "0b:", i1)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "0b:", i)
             numChars = GetDataLength(dataString, dataPos)
             value = CInt(CDbl(dataString.Substring(dataPos, numChars)) * 10)
             ' Bytes 56 to 79, map #2 of the first throttle band, low byte first.
-            dataArray(56 + (2 * i1)) = (value And &HFF)
-            dataArray(57 + (2 * i1)) = (value And &HFF00) >> 8
+            dataArray(56 + (2 * i)) = (value And &HFF)
+            dataArray(57 + (2 * i)) = (value And &HFF00) >> 8
         Next
 
         ' empty nrs #13 to #24 --------------------------------------------------------------------------------------
-        For k1 As Byte = 0 To 11
+        For k As Byte = 0 To 11
             ' Each throttle band of angles takes 72 bytes: 24 filler bytes, 24 for map #1 and 24
             ' for map #2. The bands start at bytes 8, 80 and 152.
-            dataArray(80 + (2 * k1)) = &HAA
-            dataArray(81 + (2 * k1)) = &H0
+            dataArray(80 + (2 * k)) = &HAA
+            dataArray(81 + (2 * k)) = &H0
         Next
 
         ' nr 1 to 12 angles3 ------------------------------------------------------------------------------------
         ' data nr1 to 12
-        For i2 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "0c:", i2)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "0c:", i)
             numChars = GetDataLength(dataString, dataPos)
             value = CInt(CDbl(dataString.Substring(dataPos, numChars)) * 10)
             ' Bytes 104 to 127, map #1 of the second throttle band.
-            dataArray(104 + (2 * i2)) = (value And &HFF)
-            dataArray(105 + (2 * i2)) = (value And &HFF00) >> 8
+            dataArray(104 + (2 * i)) = (value And &HFF)
+            dataArray(105 + (2 * i)) = (value And &HFF00) >> 8
         Next
 
         ' nr 1 to 12 angles4 -------------------------------------------------------------------------------------
         ' data nr1 to 12
-        For i3 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "0d:", i3)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "0d:", i)
             numChars = GetDataLength(dataString, dataPos)
             value = CInt(CDbl(dataString.Substring(dataPos, numChars)) * 10)
             ' Bytes 128 to 151, map #2 of the second throttle band.
-            dataArray(128 + (2 * i3)) = (value And &HFF)
-            dataArray(129 + (2 * i3)) = (value And &HFF00) >> 8
+            dataArray(128 + (2 * i)) = (value And &HFF)
+            dataArray(129 + (2 * i)) = (value And &HFF00) >> 8
         Next
 
         ' empty nrs #25 to #36 --------------------------------------------------------------------------------------
-        For k2 As Byte = 0 To 11
+        For k As Byte = 0 To 11
             ' Filler bytes 152 to 175, same pattern as bytes 8 to 31.
-            dataArray(152 + (2 * k2)) = &HAA
-            dataArray(153 + (2 * k2)) = &H0
+            dataArray(152 + (2 * k)) = &HAA
+            dataArray(153 + (2 * k)) = &H0
         Next
 
         ' nr1 to nr12 angles5 ------------------------------------------------------------------------------------
         ' data nr1 to 12
-        For i4 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "0e:", i4)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "0e:", i)
             numChars = GetDataLength(dataString, dataPos)
             value = CInt(CDbl(dataString.Substring(dataPos, numChars)) * 10)
             ' Bytes 176 to 199, map #1 of the third throttle band.
-            dataArray(176 + (2 * i4)) = (value And &HFF)
-            dataArray(177 + (2 * i4)) = (value And &HFF00) >> 8
+            dataArray(176 + (2 * i)) = (value And &HFF)
+            dataArray(177 + (2 * i)) = (value And &HFF00) >> 8
         Next
 
         ' nr 1 to 12 angles6 -------------------------------------------------------------------------------------
         ' data1 to 12
-        For i5 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "0f:", i5)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "0f:", i)
             numChars = GetDataLength(dataString, dataPos)
             value = CInt(CDbl(dataString.Substring(dataPos, numChars)) * 10)
             ' Bytes 200 to 223, map #2 of the third throttle band.
-            dataArray(200 + (2 * i5)) = (value And &HFF)
-            dataArray(201 + (2 * i5)) = (value And &HFF00) >> 8
+            dataArray(200 + (2 * i)) = (value And &HFF)
+            dataArray(201 + (2 * i)) = (value And &HFF00) >> 8
         Next
 
         ' default rpm nrs 20 to 130 --------------------------------------------------------------------------
-        For i6 As Byte = 0 To 11
+        For i As Byte = 0 To 11
             ' Bytes 224 to 235 get 20, 30 … 130 whatever the text holds; the decoder never reads
             ' them.
-            dataArray(224 + i6) = 20 + 10 * i6
+            dataArray(224 + i) = 20 + 10 * i
         Next
 
         ' nr1 to nr12 rpm1 --------------------------------------------------------------------------------------
-        For i7 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "10:", i7)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "10:", i)
             numChars = GetDataLength(dataString, dataPos)
             ' Implicit Double-to-Byte conversion rounds half to even. So 4450 → 44.5 → 44, 4550 →
             ' 45.5 → 46, and 4520 → 45. Anything that rounds above 255 (from 25550 rpm up) throws
             ' OverflowException.
-            dataArray(236 + i7) = CDbl(dataString.Substring(dataPos, numChars)) / 100
+            dataArray(236 + i) = CDbl(dataString.Substring(dataPos, numChars)) / 100
         Next
 
         ' nr1 to nr12 rpm2 --------------------------------------------------------------------------------------
-        For i8 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "11:", i8)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "11:", i)
             numChars = GetDataLength(dataString, dataPos)
             ' Bytes 248 to 259, map #2 of the first band, in hundreds of rpm.
-            dataArray(248 + i8) = CDbl(dataString.Substring(dataPos, numChars)) / 100
+            dataArray(248 + i) = CDbl(dataString.Substring(dataPos, numChars)) / 100
         Next
 
         ' default rpm nrs 20 to 130 --------------------------------------------------------------------------
-        For k4 As Byte = 0 To 11
+        For k As Byte = 0 To 11
             ' Each throttle band of rev points takes 36 bytes: a 12-byte fixed row, 12 for map #1
             ' and 12 for map #2. The bands start at bytes 224, 260 and 296.
-            dataArray(260 + k4) = 20 + 10 * k4
+            dataArray(260 + k) = 20 + 10 * k
         Next
 
         ' nr1 to nr12 rpm3 --------------------------------------------------------------------------------------
-        For i9 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "12:", i9)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "12:", i)
             numChars = GetDataLength(dataString, dataPos)
             ' Bytes 272 to 283, map #1 of the second band.
-            dataArray(272 + i9) = CDbl(dataString.Substring(dataPos, numChars)) / 100
+            dataArray(272 + i) = CDbl(dataString.Substring(dataPos, numChars)) / 100
         Next
         ' nr1 to nr12 rpm4 --------------------------------------------------------------------------------------
-        For i10 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "13:", i10)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "13:", i)
             numChars = GetDataLength(dataString, dataPos)
             ' Bytes 284 to 295, map #2 of the second band.
-            dataArray(284 + i10) = CDbl(dataString.Substring(dataPos, numChars)) / 100
+            dataArray(284 + i) = CDbl(dataString.Substring(dataPos, numChars)) / 100
         Next
 
         ' default rpm nrs 20 to 130 --------------------------------------------------------------------------
-        For k6 As Byte = 0 To 11
+        For k As Byte = 0 To 11
             ' Bytes 296 to 307, fixed 20 to 130 row for the third band.
-            dataArray(296 + k6) = 20 + 10 * k6
+            dataArray(296 + k) = 20 + 10 * k
         Next
 
         ' nr1 to nr12 rpm5 --------------------------------------------------------------------------------------
-        For i11 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "14:", i11)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "14:", i)
             numChars = GetDataLength(dataString, dataPos)
             ' Bytes 308 to 319, map #1 of the third band.
-            dataArray(308 + i11) = CDbl(dataString.Substring(dataPos, numChars)) / 100
+            dataArray(308 + i) = CDbl(dataString.Substring(dataPos, numChars)) / 100
         Next
 
         ' nr1 to nr12 rpm6 --------------------------------------------------------------------------------------
-        For i12 As Byte = 0 To 11
-            dataPos = GetDataPosition(dataString, "15:", i12)
+        For i As Byte = 0 To 11
+            dataPos = GetDataPosition(dataString, "15:", i)
             numChars = GetDataLength(dataString, dataPos)
             ' Bytes 320 to 331, map #2 of the third band; the last map byte before byte 332.
-            dataArray(320 + i12) = CDbl(dataString.Substring(dataPos, numChars)) / 100
+            dataArray(320 + i) = CDbl(dataString.Substring(dataPos, numChars)) / 100
         Next
 
         ' A constant, not taken from the text; the decoder skips its character pair.
