@@ -31,7 +31,7 @@ Public Class FormMonitor
             If comErr = 1 Then GoTo ComError
 
             ' The unit reports advance in tenths of a degree, so 125 shows as 12.5.
-            Param = (Convert16StrToDec(ComIn)) / 10
+            Param = Convert16StrToDec(ComIn) / 10
             LabelIgnAngle.Text = Format(Param, "0.0")
 
             ' TPS

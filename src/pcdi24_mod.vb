@@ -304,11 +304,11 @@ Module pcdi24_mod
         ' The first two power-jet values (bytes 344 and 345) are hundreds of rpm. The last two
         ' (bytes 346 and 347) are printed unscaled. All four are unsigned, as the encoder stores them.
         tempStr2 = ConvertStrToDec(StringIn.Substring(686, 2)) * 100
-        tempStr3 = CInt(ConvertStrToDec(StringIn.Substring(688, 2)))
-        tempStr4 = CInt(ConvertStrToDec(StringIn.Substring(690, 2)))
+        tempStr3 = ConvertStrToDec(StringIn.Substring(688, 2))
+        tempStr4 = ConvertStrToDec(StringIn.Substring(690, 2))
         retStr = retStr & "1e: " & tempStr1 & " " & tempStr2 & " " & tempStr3 & " " & tempStr4 & " <power jet>" & vbCrLf
 
-        Return (retStr)
+        Return retStr
     End Function
 
 
@@ -941,7 +941,7 @@ Module pcdi24_mod
         avrDataString = avrDataString & "04: " & AVRcommand_mod.AvrDataVer & " <data ver>" & vbCrLf
 
         ' put other data into string ----------------------------------------------------------------------------------
-        dataStr = (Form1.StaticAngle.Value * 10) / 10
+        dataStr = Form1.StaticAngle.Value
         avrDataString = avrDataString & "05: " & dataStr & " <static angle>" & vbCrLf
 
         dataStr = Form1.RevLimit.Value
@@ -1175,10 +1175,10 @@ Module pcdi24_mod
         avrDataString = avrDataString & "16: " & dataStr & " " & nrIgn & " <nr ign points>" & vbCrLf
 
         ' TPS enable -------------------------------------------------------------------------------------------------
-        dataStr = CStr(0)
+        dataStr = "0"
         ' Written as "0" or "1" so both the CByte in the encoder and the Checked assignment in
         ' ShowDataString_pcdi24 accept it.
-        If (Form1.TpsEnable.Checked) Then dataStr = CStr(1)
+        If Form1.TpsEnable.Checked Then dataStr = "1"
         avrDataString = avrDataString & "17: " & dataStr & " <enable TPS>" & vbCrLf
         ' TPS close -------------------------------------------------------------------------------------------------
         dataStr = Form1.TpsClose.Value
@@ -1190,15 +1190,15 @@ Module pcdi24_mod
         dataStr = Form1.ShiftKillTime.Value
         avrDataString = avrDataString & "1a: " & dataStr & " <kill time>" & vbCrLf
         ' ignition map switch -----------------------------------------------------------------------------------------
-        dataStr = CStr(0)
+        dataStr = "0"
         ' Same 0/1 encoding as TPS enable, stored at byte 341.
-        If (Form1.IgnMapSw.Checked) Then dataStr = CStr(1)
+        If Form1.IgnMapSw.Checked Then dataStr = "1"
         avrDataString = avrDataString & "1b: " & dataStr & " <ign sw>" & vbCrLf
         ' advande 1 -----------------------------------------------------------------------------------------------------
-        dataStr = (Form1.Advance1.Value * 10) / 10
+        dataStr = Form1.Advance1.Value
         avrDataString = avrDataString & "1c: " & dataStr & " <advance 1>" & vbCrLf
         ' advande 2 -----------------------------------------------------------------------------------------------------
-        dataStr = (Form1.Advance2.Value * 10) / 10
+        dataStr = Form1.Advance2.Value
         avrDataString = avrDataString & "1d: " & dataStr & " <advance 2>" & vbCrLf
         ' powerjet ----------------------------------------------------------------------------------------------------
         dataStr = Form1.PowerJet1OnRpm.Value
